@@ -201,25 +201,32 @@ Friend Class Form1
         Dim Processes() As Process
         Processes = Process.GetProcesses
         For i = 0 To Processes.Length - 1
-            If Processes(i).ProcessName.StartsWith("Theremino_", StringComparison.OrdinalIgnoreCase) Then
-                If Processes(i).Id <> Process.GetCurrentProcess.Id Then
-                    Processes(i).CloseMainWindow()
-                    Processes(i).Close()
+            ' A process that ends during the scan has no name left to read, so it is skipped.
+            Try
+                If Processes(i).ProcessName.StartsWith("Theremino_", StringComparison.OrdinalIgnoreCase) Then
+                    If Processes(i).Id <> Process.GetCurrentProcess.Id Then
+                        Processes(i).CloseMainWindow()
+                        Processes(i).Close()
+                    End If
                 End If
-            End If
+            Catch ex As InvalidOperationException
+            End Try
         Next
         ' --- if not closed with CloseMainWindow(), kill it --------
         Processes = Process.GetProcesses
         For i = 0 To Processes.Length - 1
-            If Processes(i).ProcessName.StartsWith("Theremino_", StringComparison.OrdinalIgnoreCase) Then
-                If Processes(i).Id <> Process.GetCurrentProcess.Id Then
-                    If Processes(i).WaitForExit(1000) = False Then
-                        ' Kill failures are ignored, for example when the process has already
-                        ' exited.
-                        Try : Processes(i).Kill() : Catch ex As Exception : End Try
+            Try
+                If Processes(i).ProcessName.StartsWith("Theremino_", StringComparison.OrdinalIgnoreCase) Then
+                    If Processes(i).Id <> Process.GetCurrentProcess.Id Then
+                        If Processes(i).WaitForExit(1000) = False Then
+                            ' Kill failures are ignored, for example when the process has already
+                            ' exited.
+                            Try : Processes(i).Kill() : Catch ex As Exception : End Try
+                        End If
                     End If
                 End If
-            End If
+            Catch ex As InvalidOperationException
+            End Try
         Next
         CloseProgram()
     End Sub
