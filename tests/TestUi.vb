@@ -2,7 +2,7 @@ Imports System.IO.MemoryMappedFiles
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' Form1 held the single-copy mutex on the thread that first loaded it, and closing a form ends the
+' Form1 holds the single-copy mutex on the thread that first loaded it, and closing a form ends the
 ' process: so every form of the tests lives on one thread, and is disposed, not closed, when done.
 Friend Module TestUi
     Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
