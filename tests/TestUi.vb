@@ -54,12 +54,17 @@ Friend Module TestUi
     ' the forms of earlier tests are disposed first.
     Friend Function ShowForm(Optional ByVal ini As String = Nothing) As Form1
         DisposeForms()
-        If ini Is Nothing Then File.Delete(IniFile) Else File.WriteAllText(IniFile, ini)
+        WriteIni(IniFile, ini)
         Dim f As New Form1
         f.Show()
         Pump(200)
         Return f
     End Function
+
+    ' The settings file holds ini; Nothing: there is none
+    Private Sub WriteIni(ByVal file As String, ByVal ini As String)
+        If ini Is Nothing Then IO.File.Delete(file) Else IO.File.WriteAllText(file, ini)
+    End Sub
 
     Friend Sub DisposeForms()
         For Each old As Form1 In Application.OpenForms.OfType(Of Form1).ToList()
@@ -101,7 +106,7 @@ Friend Module TestUi
     End Function
 
     Friend Function StartProgram(ByVal ini As String, ByVal shutdownLog As String) As Process
-        If ini Is Nothing Then File.Delete(ProgramIniFile) Else File.WriteAllText(ProgramIniFile, ini)
+        WriteIni(ProgramIniFile, ini)
         Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(ProgramDir(), "ThereminoHelper.exe") & """") With {.UseShellExecute = False}
         psi.EnvironmentVariables("PATH") = Path.Combine(RootDir(), "stubs") & ":" & psi.EnvironmentVariables("PATH")
         psi.EnvironmentVariables("SHUTDOWN_LOG") = shutdownLog
