@@ -104,7 +104,7 @@ Friend Class Form1
             ' Scanner text builds up across ticks and is only handled once an LF arrives.
             If V.EndsWith(vbLf) Then
                 ' Longer input is dropped, but the box is still cleared below.
-                If V.Length <= 17 Then
+                If V.Length <= 16 Then
                     Dim Code1 As String = ""
                     Dim Code2 As String = ""
                     Code1 = Strings.Left(V, 7)
@@ -181,7 +181,7 @@ Friend Class Form1
 
 
 
-    Private Sub Properties_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SlotCursorX.LostFocus, txt_SlotCursorY.LostFocus, txt_BarCode.LostFocus
+    Private Sub Properties_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SlotCursorX.LostFocus, txt_SlotCursorY.LostFocus, txt_SlotBarcode.LostFocus
         Save_INI()
     End Sub
 

@@ -34,7 +34,7 @@ Public Class FormTests
                        Dim Scan = Sub(code As String)
                                       Slots.WriteSlot(10, -5)
                                       Slots.WriteSlot(11, -5)
-                                      f.txt_BarCode.Text = code & vbLf
+                                      f.txt_BarCode.Text = code & vbCrLf
                                       Pump(100)
                                   End Sub
                        Scan("1234567890")
@@ -43,7 +43,7 @@ Public Class FormTests
                        Assert.Equal("", f.txt_BarCode.Text)
                        Scan("7654321")
                        Assert.Equal({7654321.0!, -5.0!}, {ReadSlot(10), ReadSlot(11)})
-                       Scan("123456789012345678")
+                       Scan("123456789012345")
                        Assert.Equal({-5.0!, -5.0!}, {ReadSlot(10), ReadSlot(11)})
                        Assert.Equal("", f.txt_BarCode.Text)
                        f.txt_SlotBarcode.Text = "-1"
@@ -74,17 +74,18 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Sub Settings_SavedAreReadBackByTheNextStart_AndAMissingFileLeavesTheDefaults()
+    Sub Settings_SavedOnLeavingTheBarcodeSlotField_AreReadBack_AndAMissingFileLeavesTheDefaults()
         OnUiThread(Sub()
                        Dim f As Form1 = ShowForm()
                        Assert.Equal({-1, -1, -1}, {f.txt_SlotCursorX.NumericValueInteger, f.txt_SlotCursorY.NumericValueInteger, f.txt_SlotBarcode.NumericValueInteger})
                        Assert.False(f.MyButton_ShutDownEnable.Checked)
+                       f.txt_SlotBarcode.Focus()
                        f.txt_SlotCursorX.Text = "3"
                        f.txt_SlotCursorY.Text = "4"
                        f.txt_SlotBarcode.Text = "10"
                        f.MyButton_ShutDownEnable.Checked = True
                        f.Location = New Point(100, 200)
-                       f.Save_INI()
+                       f.txt_SlotCursorX.Focus()
                        Dim g As Form1 = ShowForm(File.ReadAllText(IniFile) & vbLf & "SlotCursorX=x")
                        Assert.Equal({3, 4, 10}, {g.txt_SlotCursorX.NumericValueInteger, g.txt_SlotCursorY.NumericValueInteger, g.txt_SlotBarcode.NumericValueInteger})
                        Assert.True(g.MyButton_ShutDownEnable.Checked)
