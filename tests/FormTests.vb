@@ -1,4 +1,4 @@
-' The jobs of ../shared/JOBS.md, on Form1 shown in this process
+' What the program does, on Form1 shown in this process
 Public Class FormTests
 
     <Fact>

@@ -1,4 +1,4 @@
-' The jobs that end the program, on the built program started as a child process
+' What ends the program, on the built program started as a child process
 Public Class ProgramTests
 
     <Theory>

@@ -92,7 +92,7 @@ Friend Module TestUi
     End Sub
 
     ' ===============================================================================
-    '  THE BUILT PROGRAM AS A CHILD PROCESS, for the jobs that end it
+    '  THE BUILT PROGRAM AS A CHILD PROCESS, for what ends it
     ' ===============================================================================
     ' Where the control that pick chooses stands on the screen, measured on a Form1 in this process
     ' that loads the same settings as the child will, then disposed.
